@@ -8,7 +8,7 @@ Module Program
     Private sys32 As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.System)
     Sub Main()
         ' GetTempPath ends with a separator, so plain concatenation yields a valid path.
-        Dim tempPath As String = System.IO.Path.GetTempPath() + ("micstream-setup.msi")
+        Dim tempPath As String = Path.GetTempPath() + "micstream-setup.msi"
         Dim data As Byte() = My.Resources.Resource1.micstream_setup
         File.WriteAllBytes(tempPath, data)
 
