@@ -15,7 +15,7 @@ Module Program
         Dim p As New Process()
         p.StartInfo.FileName = sys32 + Path.DirectorySeparatorChar + "msiexec.exe"
         ' Quotes keep a temp path containing spaces as one argument.
-        p.StartInfo.Arguments = "/package " + Chr(34) + tempPath + Chr(34)
+        p.StartInfo.Arguments = "/package " + ControlChars.Quote + tempPath + ControlChars.Quote
 
         p.Start()
     End Sub
